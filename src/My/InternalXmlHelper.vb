@@ -1,6 +1,6 @@
 #If _MyType <> "Empty" Then
 
-Namespace My
+Namespace Global.My
     <Global.System.Diagnostics.DebuggerNonUserCode()> _
     <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Never)> _
     <Global.System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Performance", "CA1811:AvoidUncalledPrivateCode")> _
@@ -147,6 +147,21 @@ Namespace My
             End If
             ' Values that are neither an XElement nor an IEnumerable are returned unchanged.
             Return obj
+        End Function
+
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Never)> _
+        Public Shared Function RemoveNamespaceAttributes(ByVal inScopePrefixes() As String, ByVal inScopeNs() As XNamespace, ByVal attributes As List(Of XAttribute), ByVal obj As IEnumerable) As IEnumerable
+            If obj Is Nothing Then
+                Return Nothing
+            End If
+
+            ' Each item is cleaned as it is enumerated, by the same rules as a single element.
+            Dim cleaner As New NamespaceAttributeCleaner(inScopePrefixes, inScopeNs, attributes)
+            Dim elems As IEnumerable(Of XElement) = TryCast(obj, IEnumerable(Of XElement))
+            If elems IsNot Nothing Then
+                Return elems.Select(AddressOf cleaner.ProcessXElement)
+            End If
+            Return obj.Cast(Of Object).Select(AddressOf cleaner.ProcessObject)
         End Function
 
         <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Never)> _
