@@ -1,7 +1,7 @@
 Class AboutWindow
     Friend WithEvents Timer1 As System.Windows.Threading.DispatcherTimer
 
-    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub AboutWindow_Loaded(ByVal sender As Object, ByVal e As EventArgs)
         lblYear.Content += CStr(Now.Year)
         Timer1 = New System.Windows.Threading.DispatcherTimer
         Timer1.Interval = TimeSpan.FromSeconds(20)
@@ -10,9 +10,9 @@ Class AboutWindow
 
     ''' <summary>
     ''' Timer1 is declared WithEvents, so this handler follows whichever timer Timer1 currently
-    ''' holds, including the one created above; its first tick closes the window.
+    ''' holds, including the one that AboutWindow_Loaded creates; its first tick closes the window.
     ''' </summary>
-    Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
         Me.Close()
     End Sub
 
